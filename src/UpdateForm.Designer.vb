@@ -37,9 +37,11 @@
         Me.cdbHelpColor = New System.Windows.Forms.ColorDialog()
         Me.cdbHelpPrint = New System.Windows.Forms.PrintDialog()
         Me.frmCtlrAddr = New System.Windows.Forms.GroupBox()
+        Me.cmdFindSrvrs = New System.Windows.Forms.Button()
         Me.combSrvrs = New System.Windows.Forms.ComboBox()
         Me.cmdLink = New System.Windows.Forms.Button()
         Me.cmdHelp = New System.Windows.Forms.Button()
+        Me.cmdRdID = New System.Windows.Forms.Button()
         Me.txtRev = New System.Windows.Forms.TextBox()
         Me.txtError = New System.Windows.Forms.TextBox()
         Me.frmResults = New System.Windows.Forms.GroupBox()
@@ -217,6 +219,24 @@
         Me.frmCtlrAddr.Visible = True
         Me.frmCtlrAddr.Name = "frmCtlrAddr"
         '
+        'cmdFindSrvrs
+        '
+        Me.cmdFindSrvrs.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.cmdFindSrvrs.Text = "Find Servers"
+        Me.cmdFindSrvrs.Size = New System.Drawing.Size(81, 33)
+        Me.cmdFindSrvrs.Location = New System.Drawing.Point(8, 16)
+        Me.cmdFindSrvrs.TabIndex = 15
+        Me.ToolTip1.SetToolTip(Me.cmdFindSrvrs, "Looks for VXI-11 servers")
+        Me.cmdFindSrvrs.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdFindSrvrs.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdFindSrvrs.CausesValidation = True
+        Me.cmdFindSrvrs.Enabled = True
+        Me.cmdFindSrvrs.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdFindSrvrs.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdFindSrvrs.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdFindSrvrs.TabStop = True
+        Me.cmdFindSrvrs.Name = "cmdFindSrvrs"
+        '
         'combSrvrs
         '
         Me.combSrvrs.Size = New System.Drawing.Size(193, 21)
@@ -272,6 +292,24 @@
         Me.cmdHelp.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmdHelp.TabStop = True
         Me.cmdHelp.Name = "cmdHelp"
+        '
+        'cmdRdID
+        '
+        Me.cmdRdID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.cmdRdID.Text = "Read ID"
+        Me.cmdRdID.Size = New System.Drawing.Size(92, 25)
+        Me.cmdRdID.Location = New System.Drawing.Point(456, 120)
+        Me.cmdRdID.TabIndex = 16
+        Me.ToolTip1.SetToolTip(Me.cmdRdID, "Reads the ID string of the linked server")
+        Me.cmdRdID.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdRdID.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdRdID.CausesValidation = True
+        Me.cmdRdID.Enabled = True
+        Me.cmdRdID.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdRdID.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdRdID.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdRdID.TabStop = True
+        Me.cmdRdID.Name = "cmdRdID"
         '
         'txtRev
         '
@@ -397,6 +435,7 @@
         Me.Controls.Add(frm8065)
         Me.Controls.Add(frmCtlrAddr)
         Me.Controls.Add(cmdHelp)
+        Me.Controls.Add(cmdRdID)
         Me.Controls.Add(txtRev)
         Me.Controls.Add(txtError)
         Me.Controls.Add(frmResults)
@@ -405,6 +444,7 @@
         Me.frmSetup.Controls.Add(cmdLdFlash)
         Me.frmSetup.Controls.Add(cmdReboot)
         Me.frm8065.Controls.Add(txtSvrResp)
+        Me.frmCtlrAddr.Controls.Add(cmdFindSrvrs)
         Me.frmCtlrAddr.Controls.Add(combSrvrs)
         Me.frmCtlrAddr.Controls.Add(cmdLink)
         Me.frmResults.Controls.Add(txtResults)
@@ -427,10 +467,12 @@
     Public cdbHelpFont As System.Windows.Forms.FontDialog
     Public cdbHelpColor As System.Windows.Forms.ColorDialog
     Public cdbHelpPrint As System.Windows.Forms.PrintDialog
+    Public WithEvents cmdFindSrvrs As System.Windows.Forms.Button
     Public WithEvents combSrvrs As System.Windows.Forms.ComboBox
     Public WithEvents cmdLink As System.Windows.Forms.Button
     Public WithEvents frmCtlrAddr As System.Windows.Forms.GroupBox
     Public WithEvents cmdHelp As System.Windows.Forms.Button
+    Public WithEvents cmdRdID As System.Windows.Forms.Button
     Public WithEvents txtRev As System.Windows.Forms.TextBox
     Public WithEvents txtError As System.Windows.Forms.TextBox
     Public WithEvents txtResults As System.Windows.Forms.TextBox

@@ -38,7 +38,7 @@ Friend Class UpdateForm
 	Public MsgSentFlg As Object
 	Public ErrorCode As Short
 
-	Private Sub cmdFindSrvrs_Click()
+	Private Sub cmdFindSrvrs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFindSrvrs.Click
 		Dim NumSvrs As Short
 		Dim indx As Object
 		txtError.Visible = False
@@ -370,7 +370,7 @@ Friend Class UpdateForm
 
     End Sub
 
-    Private Sub cmdRdID_Click()
+    Private Sub cmdRdID_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRdID.Click
 		txtError.Visible = False
 		Instring = SPACE80S
         ErrorCode = idnReply(Instring)
