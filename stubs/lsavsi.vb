@@ -52,13 +52,11 @@ Friend Module lsavsi
 		Linked = Nothing
 		If Not Units.ContainsKey(name) Then
 			Dim list = ReadList()
-			If list Is Nothing Then Return -1
-			For Each fields In list.Where(Function(f) f(0) = name)
-				Dim settings = New String() {fields(3), fields(5), fields(6)}
-				Units(name) = New Unit With {.Company = fields(1), .Model = fields(2), .DateCode = fields(4),
-					.Settings = settings, .Saved = CType(settings.Clone(), String())}
-			Next
-			If Not Units.ContainsKey(name) Then Return -1
+			Dim fields = list?.FirstOrDefault(Function(f) f(0) = name)
+			If fields Is Nothing Then Return -1
+			Dim settings = New String() {fields(3), fields(5), fields(6)}
+			Units(name) = New Unit With {.Company = fields(1), .Model = fields(2), .DateCode = fields(4),
+				.Settings = settings, .Saved = CType(settings.Clone(), String())}
 		End If
 		Linked = Units(name)
 		Return 1
@@ -75,10 +73,8 @@ Friend Module lsavsi
 		If Linked Is Nothing Then Return -1
 		If mode = 0 Then
 			FillBuffer(value, Linked.Settings(field))
-		ElseIf mode = 1 Then
-			Linked.Settings(field) = value.TrimEnd(" "c, Chr(0))
 		Else
-			Return -1
+			Linked.Settings(field) = value.TrimEnd(" "c, Chr(0))
 		End If
 		Return 0
 	End Function
