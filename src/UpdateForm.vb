@@ -54,7 +54,7 @@ Friend Class UpdateForm
 		NumSvrs = findVXIserver(0, server)
 		' -1 means the interface could not be queried, and 0 means it answered with no servers.
 		If NumSvrs = -1 Then 'error talking to the card
-			txtError.Text = "Find Server Error" & Str(ErrorCode) & " - Retry"
+			txtError.Text = "Find Server Error" & Str(NumSvrs) & " - Retry"
 			txtError.Visible = True
 			Beep()
 		ElseIf NumSvrs = 0 Then 'no servers found
@@ -82,6 +82,7 @@ Friend Class UpdateForm
 					txtError.Text = "Find Server Fetch Error" & Str(ErrorCode) & " Unable to find expected number of servers"
 					txtError.Visible = True
 					Beep()
+					Exit For
 				End If
 			Next indx
 		End If
@@ -275,6 +276,9 @@ Friend Class UpdateForm
                 txtError.Visible = True
                 Beep()
                 txtResults.Text = "Unable to update unit without a MAC Address"
+                ' Cleared so that the next link reads the MAC address again.
+                UpdateState = 0
+                OldIDN = ""
                 Exit Sub
             End If
             txtSvrResp.Text = txtSvrResp.Text + NewLine + "Mac Address = " + macaddr
@@ -307,14 +311,16 @@ Friend Class UpdateForm
 
         If UpdateState = 2 Then
             cmdWrtRev()
+            If ErrorCode <> 0 Then Exit Sub
             txtResults.Text = txtResults.Text + NewLine + "Rebooting the unit now. Wait for the RDY LED to come back on or blink."
             txtResults.Text = txtResults.Text + NewLine + "Find and relink to the unit to complete the update process."
             Tdelay(1)
             cmdReboot_Click(cmdReboot, New System.EventArgs())
+            If ErrorCode <> 0 Then Exit Sub
 
 
-            ' Set after the reboot request because the link is gone. The next Create Link runs the
-            ' verification.
+            ' Set after a good reboot request because the link is gone. The next Create Link runs the
+            ' verification. A failed write or reboot keeps state 2, so the next link writes again.
             UpdateState = 3
             Exit Sub
         End If
@@ -484,6 +490,12 @@ Friend Class UpdateForm
 
         Instring = SPACE80S
         ErrorCode = idnReply(Instring)
+        If ErrorCode <> 0 Then
+            txtError.Text = "Read ID string error" & Str(ErrorCode) & " - Retry or Relink"
+            txtError.Visible = True
+            Beep()
+            Exit Sub
+        End If
         'clean up string
         pos = InStr(Instring, Chr(0))
         Instring = Strings.Left(Instring, pos - 1)
@@ -527,8 +539,9 @@ Friend Class UpdateForm
 
         starttime = VB.Timer()
         ' Busy-waits on VB.Timer (seconds since midnight). The form does not process messages
-        ' during the wait, which is why Refresh is called before each delay.
-        Do Until VB.Timer() >= starttime + delaytime
+        ' during the wait, which is why Refresh is called before each delay. The timer restarts at
+        ' zero at midnight, which also ends the wait.
+        Do Until VB.Timer() >= starttime + delaytime Or VB.Timer() < starttime
         Loop
 
     End Sub

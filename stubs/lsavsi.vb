@@ -68,11 +68,15 @@ Friend Module lsavsi
 		Return 0
 	End Function
 
-	' Mode 0 reads the setting into the buffer; mode 1 writes the value to the unit.
+	' Mode 0 reads the setting into the buffer; mode 1 writes the value to the unit. A unit
+	' holds no empty setting: reading an unset one fails, and so does writing an empty value.
 	Private Function Setting(ByVal field As Integer, ByVal mode As Integer, ByRef value As String) As Integer
 		If Linked Is Nothing Then Return -1
 		If mode = 0 Then
+			If Linked.Settings(field) = "" Then Return -1
 			FillBuffer(value, Linked.Settings(field))
+		ElseIf value.Trim(" "c, Chr(0)) = "" Then
+			Return -1
 		Else
 			Linked.Settings(field) = value.TrimEnd(" "c, Chr(0))
 		End If

@@ -87,6 +87,12 @@ Public Class UpdateFormTests
 		Link("169.254.48.65")
 		Assert.StartsWith("InitConfig link error", Window.txtError.Text)
 		Assert.Equal("", Window.txtSvrResp.Text)
+		UseUnits("no-mac, Fabrikam, 4865, SN-no-mac, 120412, , 01.03")
+		Link("no-mac")
+		Assert.StartsWith("Device MAC address read Error", Window.txtError.Text)
+		lsavsi.mac_address(1, "2486500A117")
+		Link("no-mac")
+		Assert.True(Window.cmdLdFlash.Enabled)
 	End Sub
 
 	<Fact>
@@ -131,6 +137,16 @@ Public Class UpdateFormTests
 		Dim revision = "       "
 		Assert.Equal(0, lsavsi.fw_revision(0, revision))
 		Assert.Equal("01.04  ", revision)
+	End Sub
+
+	<Fact>
+	Public Sub FailedWriteBackShowsErrorAndDoesNotReboot()
+		UseUnits("no-serial, Fabrikam, 4865, , 120412, 2486500A117, 01.03")
+		Link("no-serial")
+		ProgramFlash(AllFiles)
+		Link("no-serial")
+		Assert.True(Window.txtError.Visible)
+		Assert.StartsWith("Device serial number write Error", Window.txtError.Text)
 	End Sub
 
 	<Fact>
