@@ -16,7 +16,7 @@ Friend Class UpdateForm
 
 	Public ThisModel As String
 	Dim CmdStr As String
-	Dim SPACE80S As String
+	Dim SPACE100S As String
 	Public Linknum As Integer
 	Dim HTMLFiles(10) As String
 	Dim HFileCnt As Short
@@ -48,7 +48,7 @@ Friend Class UpdateForm
 		txtResults.Text = "FindServers: Wait while looking for VXI-11 Interfaces"
 		txtResults.Refresh()
 
-		server = SPACE80S
+		server = SPACE100S
         '3/2/00 fix: increase timeout to 20 sec in lsavsi.bas
 		'the LAN interface card is not plugged in or is malfunctioning.
 		NumSvrs = findVXIserver(0, server)
@@ -224,7 +224,7 @@ Friend Class UpdateForm
         txtResults.Text = "Link created to server " & server
 
         'query the device for the Serial Number and Model Number -
-        Instring = SPACE80S
+        Instring = SPACE100S
         ErrorCode = idnReply(Instring)
         If ErrorCode <> 0 Then
             txtError.Text = "Read ID string error" & Str(ErrorCode) & " - Retry or Relink"
@@ -329,7 +329,7 @@ Friend Class UpdateForm
             ' Cleared before verifying, so any failure below returns the tool to the first-link
             ' stage.
             UpdateState = 0
-            Instring = SPACE80S
+            Instring = SPACE100S
             ErrorCode = idnReply(Instring)
             If ErrorCode <> 0 Then
                 txtError.Text = "Read ID string error" & Str(ErrorCode) & " - Retry or Relink"
@@ -378,7 +378,7 @@ Friend Class UpdateForm
 
     Private Sub cmdRdID_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRdID.Click
 		txtError.Visible = False
-		Instring = SPACE80S
+		Instring = SPACE100S
         ErrorCode = idnReply(Instring)
         txtResults.Text = Instring
         txtSvrResp.Text = Instring
@@ -488,7 +488,7 @@ Friend Class UpdateForm
             Exit Sub
         End If
 
-        Instring = SPACE80S
+        Instring = SPACE100S
         ErrorCode = idnReply(Instring)
         If ErrorCode <> 0 Then
             txtError.Text = "Read ID string error" & Str(ErrorCode) & " - Retry or Relink"
@@ -610,7 +610,7 @@ Friend Class UpdateForm
         combSrvrs.Items.Insert(0, "169.254.48.65")
 
         ' Reply buffer template of 100 spaces. The native calls fill it in place.
-        SPACE80S = Space(100)
+        SPACE100S = Space(100)
 		NewLine = vbCrLf
 		' Str puts a leading space before positive numbers, so " 4865" follows the text. The same
 		' applies to the error codes shown elsewhere.
