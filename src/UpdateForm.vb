@@ -586,7 +586,6 @@ Friend Class UpdateForm
 
     Private Sub UpdateForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        Dim x As Object
         Dim Rev As String
 
         Rev = "Revised 09-05-21"
@@ -614,14 +613,12 @@ Friend Class UpdateForm
 		NewLine = vbCrLf
 		' Str puts a leading space before positive numbers, so " 4865" follows the text. The same
 		' applies to the error codes shown elsewhere.
-		txtModel.Text = "Firmware Update Program for Fabrikam Model " & Str(CDbl("4865"))
+		txtModel.Text = "Firmware Update Program for Fabrikam Model " & Str(4865)
 		txtRev.Text = Rev
         txtError.Text = ""
         txtResults.Text = ""
         txtResults.Enabled = True
         txtError.Enabled = False
-
-        x = 0
 
 	End Sub
 
